@@ -34,10 +34,10 @@ Partial Public Class Form_Main
 
         ' "AUTO" uses the default language; any other saved value is used as a culture name
         ' unchanged.
-        If My.Resources.Settings.Default.Language = "AUTO" Then
+        If My.Settings.Language = "AUTO" Then
             Variable.aplilang = Variable.defaultlang
         Else
-            Variable.aplilang = My.Resources.Settings.Default.Language
+            Variable.aplilang = My.Settings.Language
         End If
 
         ' CreateSpecificCulture turns a neutral name such as "ja" into a specific culture such as

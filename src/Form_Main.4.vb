@@ -41,7 +41,7 @@ Partial Public Class Form_Main
         ' is off, so a locked form keeps it disabled.
         Nud_compdelay.Enabled = False
         Set_compdelaytime()
-        If My.Resources.Settings.Default.SettingLock = False Then Nud_compdelay.Enabled = True
+        If My.Settings.SettingLock = False Then Nud_compdelay.Enabled = True
     End Sub
 
     Private Sub Nud_compdelay_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Nud_compdelay.TextChanged
@@ -117,7 +117,7 @@ Partial Public Class Form_Main
                         ' "12.50E+06".
                         cmd_lower = Convert_compval_to_str(lower) & "E+06"
                         Nud_comp_lower.DecimalPlaces = Get_comp_decimal(lower)
-                        If My.Resources.Settings.Default.SettingLock = False Then Nud_comp_lower.Enabled = True
+                        If My.Settings.SettingLock = False Then Nud_comp_lower.Enabled = True
                     End If
 
                     If (comp_selected_upper = "OFF") Then
@@ -126,7 +126,7 @@ Partial Public Class Form_Main
                     Else
                         cmd_upper = Convert_compval_to_str(upper) & "E+06"
                         Nud_comp_upper.DecimalPlaces = Get_comp_decimal(upper)
-                        If My.Resources.Settings.Default.SettingLock = False Then Nud_comp_upper.Enabled = True
+                        If My.Settings.SettingLock = False Then Nud_comp_upper.Enabled = True
                     End If
 
                     ' The upper limit goes first and the lower limit second. Get_comp reads the
@@ -181,7 +181,7 @@ Partial Public Class Form_Main
             ' Decimal places follow the value read back, the same rule Set_comp uses when it
             ' formats the value.
             Nud_comp_lower.DecimalPlaces = Get_comp_decimal(Nud_comp_lower.Value)
-            If My.Resources.Settings.Default.SettingLock = False Then Nud_comp_lower.Enabled = True
+            If My.Settings.SettingLock = False Then Nud_comp_lower.Enabled = True
         End If
 
         If (str_upper = "OFF") Then
@@ -194,7 +194,7 @@ Partial Public Class Form_Main
             str_upper = str_upper.Replace("E+06", "")
             Nud_comp_upper.Value = StringToDouble(str_upper, False)
             Nud_comp_upper.DecimalPlaces = Get_comp_decimal(Nud_comp_upper.Value)
-            If My.Resources.Settings.Default.SettingLock = False Then Nud_comp_upper.Enabled = True
+            If My.Settings.SettingLock = False Then Nud_comp_upper.Enabled = True
         End If
     End Sub
 
@@ -206,7 +206,7 @@ Partial Public Class Form_Main
         If Cbx_comp_upper.SelectedItem = "OFF" Then
             Nud_comp_upper.Enabled = False
         Else
-            If My.Resources.Settings.Default.SettingLock = False Then Nud_comp_upper.Enabled = True
+            If My.Settings.SettingLock = False Then Nud_comp_upper.Enabled = True
         End If
     End Sub
 
@@ -214,7 +214,7 @@ Partial Public Class Form_Main
         If Cbx_comp_lower.SelectedItem = "OFF" Then
             Nud_comp_lower.Enabled = False
         Else
-            If My.Resources.Settings.Default.SettingLock = False Then Nud_comp_lower.Enabled = True
+            If My.Settings.SettingLock = False Then Nud_comp_lower.Enabled = True
         End If
     End Sub
 
@@ -280,11 +280,11 @@ Partial Public Class Form_Main
             Cbx_shortchecktime.Enabled = False
             Nud_shortchecktime.Enabled = False
         Else
-            If My.Resources.Settings.Default.SettingLock = False Then Cbx_shortchecktime.Enabled = True
+            If My.Settings.SettingLock = False Then Cbx_shortchecktime.Enabled = True
             If Cbx_shortchecktime.SelectedItem = "AUTO" Then
                 Nud_shortchecktime.Enabled = False
             Else
-                If My.Resources.Settings.Default.SettingLock = False Then Nud_shortchecktime.Enabled = True
+                If My.Settings.SettingLock = False Then Nud_shortchecktime.Enabled = True
             End If
         End If
     End Sub
@@ -388,7 +388,7 @@ Partial Public Class Form_Main
         If Not isOpen Then Exit Sub
         Nud_shortchecktime.Enabled = False
         Set_shortchecktime()
-        If My.Resources.Settings.Default.SettingLock = False Then Nud_shortchecktime.Enabled = True
+        If My.Settings.SettingLock = False Then Nud_shortchecktime.Enabled = True
     End Sub
 
     Private Sub Nud_shortchecktime_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Nud_shortchecktime.TextChanged
@@ -529,7 +529,7 @@ Partial Public Class Form_Main
             Set_contrast()
         End If
 
-        If My.Resources.Settings.Default.SettingLock = False Then Nud_contrast.Enabled = True
+        If My.Settings.SettingLock = False Then Nud_contrast.Enabled = True
     End Sub
 
     Private Sub Nud_contrast_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Nud_contrast.TextChanged

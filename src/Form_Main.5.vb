@@ -209,7 +209,7 @@ Partial Public Class Form_Main
         LanguageSet()
         ' Reapplied after the dialog closes, because the dialog may have changed the language or
         ' the setting lock.
-        SettingStatus(Not My.Resources.Settings.Default.SettingLock)
+        SettingStatus(Not My.Settings.SettingLock)
         Me.Refresh()
     End Sub
 
@@ -221,7 +221,7 @@ Partial Public Class Form_Main
             ' Commands sent from the test dialog may have changed instrument settings, so all
             ' settings are read again.
             GetAllSetting()
-            SettingStatus(Not My.Resources.Settings.Default.SettingLock)
+            SettingStatus(Not My.Settings.SettingLock)
             Me.Refresh()
         Else
             MsgBox(My.Resources.ErrNotOpen)
@@ -426,7 +426,7 @@ Partial Public Class Form_Main
         Dim Msg_Text As String
         Dim ret As DialogResult
 
-        If My.Resources.Settings.Default.StartCheck Then
+        If My.Settings.StartCheck Then
             If My.Settings.Option9299 Then
                 MsgBox(My.Resources.InfoExternalStart)
                 flag = True

@@ -87,7 +87,7 @@ Partial Public Class Form_Main
     Private Sub Nud_comp_upper_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Nud_comp_upper.ValueChanged
         ' With the settings lock on, the first value change disables the box, so the limit cannot
         ' be changed again.
-        If My.Resources.Settings.Default.SettingLock = True Then
+        If My.Settings.SettingLock = True Then
             Nud_comp_upper.Enabled = False
         End If
     End Sub
@@ -101,7 +101,7 @@ Partial Public Class Form_Main
     End Sub
 
     Private Sub Nud_comp_lower_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Nud_comp_lower.ValueChanged
-        If My.Resources.Settings.Default.SettingLock = True Then
+        If My.Settings.SettingLock = True Then
             Nud_comp_lower.Enabled = False
         End If
     End Sub

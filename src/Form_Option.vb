@@ -4,14 +4,14 @@ Public Class Form_Option
         Me.Cbx_start_check.Text = My.Resources.OptionStartCheck
         Me.Cbx_setting_lock.Text = My.Resources.OptionSettingLock
         Me.Cbx_setting_opt9299.Text = My.Resources.Option9299
-        Me.Cbx_start_check.Checked = My.Resources.Settings.Default.StartCheck
-        Me.Cbx_setting_lock.Checked = My.Resources.Settings.Default.SettingLock
+        Me.Cbx_start_check.Checked = My.Settings.StartCheck
+        Me.Cbx_setting_lock.Checked = My.Settings.SettingLock
         ' Any stored language other than the three known codes is shown as Auto.
-        If My.Resources.Settings.Default.Language = "AUTO" Then
+        If My.Settings.Language = "AUTO" Then
             Me.Rbtn_Lang_auto.Checked = True
-        ElseIf My.Resources.Settings.Default.Language = "ja-JP" Then
+        ElseIf My.Settings.Language = "ja-JP" Then
             Me.Rbtn_Lang_ja.Checked = True
-        ElseIf My.Resources.Settings.Default.Language = "en-US" Then
+        ElseIf My.Settings.Language = "en-US" Then
             Me.Rbtn_Lang_en.Checked = True
         Else
             Me.Rbtn_Lang_auto.Checked = True
@@ -20,8 +20,8 @@ Public Class Form_Option
 
     Private Sub Btn_Option_OK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_Option_OK.Click
         Dim buf As String
-        My.Resources.Settings.Default.StartCheck = Me.Cbx_start_check.Checked
-        My.Resources.Settings.Default.SettingLock = Me.Cbx_setting_lock.Checked
+        My.Settings.StartCheck = Me.Cbx_start_check.Checked
+        My.Settings.SettingLock = Me.Cbx_setting_lock.Checked
         ' These codes must match the ones tested in Form_Option_Load, or the choice is shown as
         ' Auto next time.
         If Me.Rbtn_Lang_auto.Checked Then
@@ -35,11 +35,11 @@ Public Class Form_Option
         End If
         ' The language message appears only when the choice actually changes. StartCheck and
         ' SettingLock are saved either way.
-        If buf <> My.Resources.Settings.Default.Language Then
+        If buf <> My.Settings.Language Then
             MsgBox(My.Resources.LangChange)
-            My.Resources.Settings.Default.Language = buf
+            My.Settings.Language = buf
         End If
-        My.Resources.Settings.Default.Save()
+        My.Settings.Save()
         Me.Close()
     End Sub
 
