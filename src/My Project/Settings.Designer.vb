@@ -16,6 +16,14 @@ Namespace My
             End If
         End Sub
 
+        ' Mono writes a setting that still holds its default value as an empty value, which reads
+        ' back as "" at the next start; assigning every value before a save writes each one out.
+        Private Sub MySettings_SettingsSaving(ByVal sender As Object, ByVal e As Global.System.ComponentModel.CancelEventArgs) Handles MyBase.SettingsSaving
+            For Each setting As Global.System.Configuration.SettingsProperty In Me.Properties
+                Me(setting.Name) = Me(setting.Name)
+            Next
+        End Sub
+
         Public Shared ReadOnly Property [Default]() As MySettings
             Get
                 If Not addedHandler Then
