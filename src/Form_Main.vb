@@ -130,6 +130,8 @@ Partial Public Class Form_Main
     ''' field is Nothing, and each Handles clause attaches only when its field is assigned.
     ''' </summary>
     Public Sub New()
+        ' The saved language is set before the controls take their captions from the resources.
+        LanguageSet()
         InitializeComponent()
     End Sub
 
