@@ -30,6 +30,11 @@ Module Harness
         If invoker Is Nothing Then
             Directory.CreateDirectory(Folder)
             Environment.CurrentDirectory = Folder
+            AddHandler AppDomain.CurrentDomain.ProcessExit,
+                Sub()
+                    StopInstrument()
+                    invoker.Invoke(New MethodInvoker(AddressOf Application.ExitThread))
+                End Sub
             Dim ready As New Threading.ManualResetEvent(False)
             Dim thread As New Threading.Thread(
                 Sub()
@@ -74,15 +79,18 @@ Module Harness
         Main.Btn_rs232c_open.PerformClick()
     End Sub
 
+    Private Sub StopInstrument()
+        If line Is Nothing Then Return
+        Process.Start("kill", line.Id.ToString()).WaitForExit()
+        line.WaitForExit()
+    End Sub
+
     Private Sub StartInstrument(ByVal options() As String)
-        If line IsNot Nothing Then
-            Process.Start("kill", line.Id.ToString()).WaitForExit()
-            line.WaitForExit()
-        End If
+        StopInstrument()
         File.Delete(Path.Combine(Folder, "COM7"))
         Dim other = If(options Is Nothing, "EXEC:""sleep 600""",
             "EXEC:""" & String.Join(" ", {"mono", Environment.GetEnvironmentVariable("ST5520_SIMULATOR")}.Concat(options)) & """,pty,raw,echo=0")
-        line = Process.Start(New ProcessStartInfo("socat", "pty,link=COM7,raw,echo=0 " & other) With {.UseShellExecute = False, .WorkingDirectory = Folder})
+        line = Process.Start(New ProcessStartInfo("socat", "pty,link=COM7,raw,echo=0 " & other) With {.UseShellExecute = False, .WorkingDirectory = Folder, .RedirectStandardOutput = True})
         WaitFor(Function() File.Exists(Path.Combine(Folder, "COM7")))
         If options Is Nothing Then Return
         ' The simulator is up once it answers.
