@@ -5,6 +5,14 @@ Imports Messages = ST5520SampleApplication.My.Resources.Resources
 ''' <summary>One test a job, done from the window as a user does it.</summary>
 Public Class JobTests
 
+    ''' <summary>In the Restore dialog: browse for a file, restore it, close.</summary>
+    Private ReadOnly restore As Action(Of Form) =
+        Sub(dialog)
+            CType(dialog, Btn_file).Button1.PerformClick()
+            CType(dialog, Btn_file).Btn_restore.PerformClick()
+            CType(dialog, Btn_file).Btn_close.PerformClick()
+        End Sub
+
     <Fact>
     Public Sub Start_ListsPortsAndAppliesSavedSpeedAndLanguage()
         Run(Sub()
@@ -366,12 +374,6 @@ Public Class JobTests
                 Main.Btn_rs232c_close.PerformClick()
                 Fresh()
                 Connect()
-                Dim restore As Action(Of Form) =
-                    Sub(dialog)
-                        CType(dialog, Btn_file).Button1.PerformClick()
-                        CType(dialog, Btn_file).Btn_restore.PerformClick()
-                        CType(dialog, Btn_file).Btn_close.PerformClick()
-                    End Sub
                 texts = Answering(Sub() Main.RestoreToolStripMenuItem.PerformClick(), restore, ChooseFile(backup), Ok, Ok)
                 Assert.Equal(Messages.InfoRestoreEnd, texts.Last())
                 Assert.Equal(750D, Main.Nud_voltage.Value)
@@ -388,12 +390,6 @@ Public Class JobTests
         Run(Sub()
                 Fresh()
                 Connect()
-                Dim restore As Action(Of Form) =
-                    Sub(dialog)
-                        CType(dialog, Btn_file).Button1.PerformClick()
-                        CType(dialog, Btn_file).Btn_restore.PerformClick()
-                        CType(dialog, Btn_file).Btn_close.PerformClick()
-                    End Sub
                 Dim texts = Answering(Sub() Main.RestoreToolStripMenuItem.PerformClick(), restore, ChooseFile(other), Ok, Ok, Ok)
                 Assert.Contains(Messages.ErrBackupfile, texts)
                 Assert.Equal(":VOLTAGE 500", Ask(":VOLT?"))
