@@ -336,6 +336,7 @@ Partial Public Class Form_Main
 
             If ret = Windows.Forms.DialogResult.OK Then
                 SendMsg(":PANEL:LOAD " & ValueToString(GetSelectedPanelNo() + 1, "0"))
+                GetAllSetting()
             End If
         Else
             MsgBox(My.Resources.ErrNoPanelSave)

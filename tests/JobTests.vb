@@ -160,6 +160,7 @@ Public Class JobTests
                 Main.Nud_voltage.Value = 300
                 Assert.Equal({Messages.InfoLoadCheck}, Answering(Sub() Main.Btn_panel_load.PerformClick(), Ok))
                 Assert.Equal(":VOLTAGE 500", Ask(":VOLT?"))
+                Assert.Equal(500D, Main.Nud_voltage.Value)
 
                 Dim rename As Action(Of Form) =
                     Sub(dialog)
