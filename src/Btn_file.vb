@@ -64,7 +64,7 @@ Public Class Btn_file
 
         Command = data.Split(CChar(","))
 
-        If Command(0) = "#BRILAVEL" And (Command(1) = "ST5520" Or Command(1) = "ST5520-01") Then
+        If Command(0) = "#BRILAVEL" AndAlso (Command(1) = "ST5520" Or Command(1) = "ST5520-01") Then
 
             While (sr.Peek() > -1)
                 data = sr.ReadLine()

@@ -8,9 +8,12 @@ Public Class JobTests
     ''' <summary>In the Restore dialog: browse for a file, restore it, close.</summary>
     Private ReadOnly restore As Action(Of Form) =
         Sub(dialog)
-            CType(dialog, Btn_file).Button1.PerformClick()
-            CType(dialog, Btn_file).Btn_restore.PerformClick()
-            CType(dialog, Btn_file).Btn_close.PerformClick()
+            Try
+                CType(dialog, Btn_file).Button1.PerformClick()
+                CType(dialog, Btn_file).Btn_restore.PerformClick()
+            Finally
+                CType(dialog, Btn_file).Btn_close.PerformClick()
+            End Try
         End Sub
 
     <Fact>
@@ -387,13 +390,17 @@ Public Class JobTests
     <Fact>
     Public Sub Restore_RefusesAFileThatIsNotABackup()
         Dim other = Path.Combine(Path.GetTempPath(), "st5520-other-" & Process.GetCurrentProcess().Id & ".bak")
+        Dim nocomma = Path.Combine(Path.GetTempPath(), "st5520-nocomma-" & Process.GetCurrentProcess().Id & ".bak")
         File.WriteAllLines(other, {"#SOMEONE,ELSE", "#[MEAS]---", ":VOLTAGE 900"})
+        File.WriteAllLines(nocomma, {"hello world", "#[MEAS]---", ":VOLTAGE 900"})
         Run(Sub()
                 Fresh()
                 Connect()
-                Dim texts = Answering(Sub() Main.RestoreToolStripMenuItem.PerformClick(), restore, ChooseFile(other), Ok, Ok, Ok)
-                Assert.Contains(Messages.ErrBackupfile, texts)
-                Assert.Equal(":VOLTAGE 500", Ask(":VOLT?"))
+                For Each name In {other, nocomma}
+                    Dim texts = Answering(Sub() Main.RestoreToolStripMenuItem.PerformClick(), restore, ChooseFile(name), Ok, Ok, Ok)
+                    Assert.Contains(Messages.ErrBackupfile, texts)
+                    Assert.Equal(":VOLTAGE 500", Ask(":VOLT?"))
+                Next
             End Sub)
     End Sub
 
