@@ -12,7 +12,8 @@ Imports System.Reflection
 Module Harness
     Private invoker As Control
     Private line As Process
-    Public ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), "st5520-tests-" & Process.GetCurrentProcess().Id)
+    ' The tests' working folder, and the place of the files they write.
+    Public ReadOnly Folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "st5520-tests-" & Process.GetCurrentProcess().Id)).FullName
 
     Public ReadOnly Property Main As Form_Main
         Get
@@ -28,7 +29,6 @@ Module Harness
 
     Public Sub Run(ByVal body As Action)
         If invoker Is Nothing Then
-            Directory.CreateDirectory(Folder)
             Environment.CurrentDirectory = Folder
             AddHandler AppDomain.CurrentDomain.ProcessExit,
                 Sub()

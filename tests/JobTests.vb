@@ -281,7 +281,7 @@ Public Class JobTests
 
     <Fact>
     Public Sub Test_WithOption9299_WaitsForTheExternalStartAndRearms()
-        Dim trigger = Path.Combine(Path.GetTempPath(), "st5520-start-" & Process.GetCurrentProcess().Id)
+        Dim trigger = Path.Combine(Folder, "start")
         Run(Sub()
                 Fresh("--trigger", trigger)
                 Connect()
@@ -304,7 +304,7 @@ Public Class JobTests
 
     <Fact>
     Public Sub Results_SaveWritesTheGridAsCsvAndClearEmptiesIt()
-        Dim csv = Path.Combine(Path.GetTempPath(), "st5520-results-" & Process.GetCurrentProcess().Id & ".csv")
+        Dim csv = Path.Combine(Folder, "results.csv")
         Run(Sub()
                 Fresh()
                 Connect()
@@ -353,7 +353,7 @@ Public Class JobTests
 
     <Fact>
     Public Sub BackupAndRestore_PutTheSavedSettingsBack()
-        Dim backup = Path.Combine(Path.GetTempPath(), "st5520-backup-" & Process.GetCurrentProcess().Id & ".bak")
+        Dim backup = Path.Combine(Folder, "backup.bak")
         Run(Sub()
                 Fresh()
                 Connect()
@@ -389,8 +389,8 @@ Public Class JobTests
 
     <Fact>
     Public Sub Restore_RefusesAFileThatIsNotABackup()
-        Dim other = Path.Combine(Path.GetTempPath(), "st5520-other-" & Process.GetCurrentProcess().Id & ".bak")
-        Dim nocomma = Path.Combine(Path.GetTempPath(), "st5520-nocomma-" & Process.GetCurrentProcess().Id & ".bak")
+        Dim other = Path.Combine(Folder, "other.bak")
+        Dim nocomma = Path.Combine(Folder, "nocomma.bak")
         File.WriteAllLines(other, {"#SOMEONE,ELSE", "#[MEAS]---", ":VOLTAGE 900"})
         File.WriteAllLines(nocomma, {"hello world", "#[MEAS]---", ":VOLTAGE 900"})
         Run(Sub()
