@@ -128,6 +128,8 @@ Partial Public Class Form_Main
                         BtnStatus(True)
                         Enableinterval()
                         ret = True
+                    Else
+                        ret = False
                     End If
                 Else
                     MsgBox(My.Resources.RS232CModelError)
