@@ -265,7 +265,7 @@ Partial Public Class Form_Main
     SendQueryMsg("*ESR?")
 
     ' 設定
-    If IsNewCPU() Or command.IndexOf("0.000") > 0 Then
+    If IsNewCPU() Or command.IndexOf(" 0.000") > 0 Then
       SendMsg(command)
     Else
       SendMsg(command & "5")
@@ -798,7 +798,7 @@ Partial Public Class Form_Main
     If msg = "OFF" Then
       Nud_compdelay.Enabled = False
     Else
-      Nud_compdelay.Enabled = True
+      If Not My.Settings.SettingLock Then Nud_compdelay.Enabled = True
     End If
   End Sub
 
@@ -807,6 +807,7 @@ Partial Public Class Form_Main
 
     If IsCompDelayEnable() Then
       Dim msg As String = Getval(":COMPARATOR:DELAY?")
+      Set_compdelaytime = True
       ' The delay time is sent only when the delay mode is not OFF.
       If msg <> "OFF" Then
         ' F1 gives one decimal, and old firmware then gets the suffix from SetandCheck2; for
@@ -815,11 +816,9 @@ Partial Public Class Form_Main
         Dim query As String = ":COMPARATOR:DELAY:TIME?"
 
         ' 新CPU対応版
-        SetandCheck2(command, query)
+        Set_compdelaytime = SetandCheck2(command, query)
       End If
       Update_compdelaytime()
-
-      Set_compdelaytime = True
     Else
       Set_compdelaytime = True
     End If
