@@ -556,7 +556,7 @@ Partial Class Form_Main
         Me.Nud_contrast.InterceptArrowKeys = False
         resources.ApplyResources(Me.Nud_contrast, "Nud_contrast")
         Me.Nud_contrast.Name = "Nud_contrast"
-        Me.Nud_contrast.Value = New Decimal(New Integer() {45, 0, 0, 196608})
+        Me.Nud_contrast.Value = New Decimal(New Integer() {45, 0, 0, 0})
         '
         'Cbx_backlight
         '
