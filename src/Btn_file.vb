@@ -22,8 +22,7 @@ Public Class Btn_file
         ' Button2 makes Cancel the default, so pressing Enter does not start sending commands.
         result = MessageBox.Show(My.Resources.Resources.InfoRestoreCheck, My.Resources.Resources.StrCheck, MessageBoxButtons.OKCancel, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button2)
         If result = Windows.Forms.DialogResult.OK Then
-            Restore()
-            MsgBox(My.Resources.Resources.InfoRestoreEnd)
+            If Restore() Then MsgBox(My.Resources.Resources.InfoRestoreEnd)
         End If
     End Sub
 
@@ -45,9 +44,10 @@ Public Class Btn_file
 
     ''' <summary>
     ''' Only lines starting with ":" are sent, and only while the current "#" section is selected.
-    ''' The first line must be "#BRILAVEL" followed by ST5520 or ST5520-01.
+    ''' The first line must be "#BRILAVEL" followed by ST5520 or ST5520-01, else it returns False.
     ''' </summary>
-    Private Sub Restore()
+    Private Function Restore() As Boolean
+        Restore = False
         Dim data As String = ""
         Dim Command() As String
         Dim sr As StreamReader
@@ -65,6 +65,7 @@ Public Class Btn_file
         Command = data.Split(CChar(","))
 
         If Command(0) = "#BRILAVEL" AndAlso (Command(1) = "ST5520" Or Command(1) = "ST5520-01") Then
+            Restore = True
 
             While (sr.Peek() > -1)
                 data = sr.ReadLine()
@@ -142,7 +143,7 @@ Public Class Btn_file
             Form_Backup.SetValues(m_Measset)
         End If
 
-    End Sub
+    End Function
 
     ''' <summary>
     ''' Enables and checks only the groups whose markers appear in the file, after clearing
