@@ -12,6 +12,8 @@ Imports System.Reflection
 Module Harness
     Private invoker As Control
     Private line As Process
+    ' The lines the simulator logs when it is started with --trace.
+    Public Received As Concurrent.ConcurrentQueue(Of String)
     ' The tests' working folder, and the place of the files they write.
     Public ReadOnly Folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "st5520-tests-" & Process.GetCurrentProcess().Id)).FullName
 
@@ -90,7 +92,11 @@ Module Harness
         File.Delete(Path.Combine(Folder, "COM7"))
         Dim other = If(options Is Nothing, "EXEC:""sleep 600""",
             "EXEC:""" & String.Join(" ", {"mono", Environment.GetEnvironmentVariable("ST5520_SIMULATOR")}.Concat(options)) & """,pty,raw,echo=0")
-        line = Process.Start(New ProcessStartInfo("socat", "pty,link=COM7,raw,echo=0 " & other) With {.UseShellExecute = False, .WorkingDirectory = Folder, .RedirectStandardOutput = True})
+        line = Process.Start(New ProcessStartInfo("socat", "pty,link=COM7,raw,echo=0 " & other) With {.UseShellExecute = False, .WorkingDirectory = Folder, .RedirectStandardOutput = True, .RedirectStandardError = True})
+        Dim heard As New Concurrent.ConcurrentQueue(Of String)
+        Received = heard
+        AddHandler line.ErrorDataReceived, Sub(sender, e) heard.Enqueue(e.Data)
+        line.BeginErrorReadLine()
         WaitFor(Function() File.Exists(Path.Combine(Folder, "COM7")))
         If options Is Nothing Then Return
         ' The simulator is up once it answers.

@@ -90,7 +90,7 @@ Public Class JobTests
     <Fact>
     Public Sub MeasurementSettings_AreSentAndReadBack()
         Run(Sub()
-                Fresh()
+                Fresh("--trace")
                 Connect()
                 Dim texts = Answering(
                     Sub()
@@ -113,6 +113,9 @@ Public Class JobTests
                 Assert.Equal(":DELAY 0.250", Ask(":DEL?"))
                 Assert.Equal(":COMPARATOR:MODE PASSSTOP", Ask(":COMP:MODE?"))
                 Assert.Equal(":COMPARATOR:BEEPER FAIL", Ask(":COMP:BEEP?"))
+                ' Firmware 1.00 gets the suffix 5 on every nonzero time, 10 s too.
+                Assert.Empty(Answering(Sub() Main.Nud_timer.Value = 10D))
+                Assert.True(WaitFor(Function() Received.Contains("< :TIMER 10.0005")))
             End Sub)
     End Sub
 
