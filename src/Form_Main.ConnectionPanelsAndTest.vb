@@ -242,9 +242,9 @@ Partial Public Class Form_Main
 
     Private Sub RestoreToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RestoreToolStripMenuItem.Click
         If isOpen Then
-            Btn_file.StartPosition = FormStartPosition.CenterParent
-            Btn_file.ShowDialog()
-            Btn_file.Dispose()
+            Form_Restore.StartPosition = FormStartPosition.CenterParent
+            Form_Restore.ShowDialog()
+            Form_Restore.Dispose()
             ' A restore changes the instrument settings, so the screen is refreshed from the
             ' instrument.
             GetAllSetting()

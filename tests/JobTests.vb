@@ -9,10 +9,10 @@ Public Class JobTests
     Private ReadOnly restore As Action(Of Form) =
         Sub(dialog)
             Try
-                CType(dialog, Btn_file).Button1.PerformClick()
-                CType(dialog, Btn_file).Btn_restore.PerformClick()
+                CType(dialog, Form_Restore).Button1.PerformClick()
+                CType(dialog, Form_Restore).Btn_restore.PerformClick()
             Finally
-                CType(dialog, Btn_file).Btn_close.PerformClick()
+                CType(dialog, Form_Restore).Btn_close.PerformClick()
             End Try
         End Sub
 

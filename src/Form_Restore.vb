@@ -1,5 +1,5 @@
 Imports System.IO
-Public Class Btn_file
+Public Class Form_Restore
     ''' <summary>
     ''' Snapshot of the measurement settings. It is filled on load, refreshed just before a restore,
     ''' and written back afterwards when the measurement group is not restored.
