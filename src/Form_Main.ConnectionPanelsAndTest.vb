@@ -369,10 +369,10 @@ Partial Public Class Form_Main
 
         SendMsg(":PANEL:SAVE " & ValueToString(paneltarget, "0"))
         ' A name is set only when the slot was empty before, as "PANEL_nn". Overwriting keeps the
-        ' existing name. Chr(&H22) is the double quote around the name.
+        ' existing name, which goes out in double quotes.
         If Save <> "1" Then
             Name = "PANEL_" & ValueToString(paneltarget, "00")
-            SendMsg(":PANEL:NAME " & ValueToString(paneltarget, "0") & "," & Chr(&H22) & Name & Chr(&H22))
+            SendMsg(":PANEL:NAME " & ValueToString(paneltarget, "0") & "," & ControlChars.Quote & Name & ControlChars.Quote)
             Rbt_panel.Item(paneltarget - 1).Text = ValueToString(paneltarget, "00") & " " & Name
         End If
     End Sub

@@ -11,7 +11,7 @@ Public Class Form_Rename
         buf = Form_Main.GetMsgBuf
         ' Keeps the text after the first double quote and drops the last character. For example,
         ' 1,"ABC" gives Substring(3, 7 - 2 - 2) = "ABC".
-        buf = buf.Substring(buf.IndexOf(Chr(&H22)) + 1, buf.Length - buf.IndexOf(Chr(&H22)) - 2)
+        buf = buf.Substring(buf.IndexOf(ControlChars.Quote) + 1, buf.Length - buf.IndexOf(ControlChars.Quote) - 2)
         Me.Tbx_panelname.Text = buf
     End Sub
 
