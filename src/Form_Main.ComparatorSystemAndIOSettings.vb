@@ -69,7 +69,6 @@ Partial Public Class Form_Main
     End Function
 
     Private Function Convert_compval_to_str(ByVal val As Double) As String
-        Dim str As String = ""
         Dim decimal_val As Integer
         Dim arrFormat As Array
 
@@ -78,8 +77,7 @@ Partial Public Class Form_Main
         ' "12.50" and 456.78 becomes "456.8".
         arrFormat = New String() {"F0", "F1", "F2", "F3"}
 
-        str = ValueToString(val, arrFormat(decimal_val))
-        Return str
+        Return ValueToString(val, arrFormat(decimal_val))
     End Function
 
     ''' <summary>

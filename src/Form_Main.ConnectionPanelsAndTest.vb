@@ -154,8 +154,6 @@ Partial Public Class Form_Main
     End Sub
 
     Private Function SerialOpen() As Boolean
-        Dim ret As Boolean
-        Dim port_buf As String
         Dim port_num As String
 
         Dim start As Integer
@@ -163,37 +161,26 @@ Partial Public Class Form_Main
 
         Dim speed As Integer
 
-        ret = False
         ' Takes the text between "(" and the last ")", so "USB Serial (COM3)" gives "COM3".
         start = Cbx_rs232c_port.Text.IndexOf("(COM")
         last = Cbx_rs232c_port.Text.LastIndexOf(")")
-        port_buf = Cbx_rs232c_port.Text.Substring(start + 1, last - start - 1)
-        port_num = port_buf
+        port_num = Cbx_rs232c_port.Text.Substring(start + 1, last - start - 1)
         speed = Integer.Parse(Cbx_rs232c_speed.Text)
         rs = New RS_232C(port_num, speed)
-        ret = rs.Open
 
-        SerialOpen = ret
+        SerialOpen = rs.Open
     End Function
 
     Private Function SerialClose() As Boolean
-        Dim ret As Boolean
-
-        ret = rs.Close()
-
-        SerialClose = ret
+        SerialClose = rs.Close()
     End Function
 
     Public Function SendMsg(ByVal strMsg As String)
-        Dim ret As Object
-        ret = rs.SendMsg(strMsg)
-        Return ret
+        Return rs.SendMsg(strMsg)
     End Function
 
     Public Function SendQueryMsg(ByVal strMsg As String)
-        Dim ret As Object
-        ret = rs.SendQueryMsg(strMsg)
-        Return ret
+        Return rs.SendQueryMsg(strMsg)
     End Function
 
 
@@ -610,15 +597,12 @@ Partial Public Class Form_Main
     End Sub
 
     Private Sub UpdateMeas()
-        Dim temp As String
-        temp = GetMeasData()
         ' Values with the E+06 exponent are shown as the bare mantissa, so "1234E+06" is displayed
         ' as "1234".
-        Lbl_meas.Text = temp.Replace("E+06", "")
+        Lbl_meas.Text = GetMeasData().Replace("E+06", "")
     End Sub
 
     Private Function GetMeasData() As String
-        Dim res As String
         Dim Input_measdata As String
         Dim Input_contactdata As String
         Dim Input_shortdata As String
@@ -628,8 +612,7 @@ Partial Public Class Form_Main
         Input_contactdata = GetMsgBuf()
         SendQueryMsg(":SHOR:RES?")
         Input_shortdata = GetMsgBuf()
-        res = ConvMeasData(Input_measdata, Input_contactdata, Input_shortdata)
-        GetMeasData = res
+        GetMeasData = ConvMeasData(Input_measdata, Input_contactdata, Input_shortdata)
     End Function
 
     Private Function ConvMeasData(ByVal measdata As String, ByVal ccheck As String, ByVal scheck As String) As String
@@ -668,9 +651,7 @@ Partial Public Class Form_Main
     End Sub
 
     Private Function GetCompData() As String
-        Dim res As String
-        res = Measdata(1)
-        GetCompData = res
+        GetCompData = Measdata(1)
     End Function
 
     Private Function ConvCompData(ByVal comp As String) As String
