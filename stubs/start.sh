@@ -25,7 +25,7 @@ gcc -shared -fPIC -o "$stubs/bin/modemshim.so" "$stubs/modemshim.c" -ldl
 cd "$root/src/bin/Debug/net48"
 rm -f "$port"
 if [ $sim = 1 ]; then
-  far="EXEC:mono $stubs/ST5520Simulator/bin/Debug/net48/ST5520Simulator.exe ${opts[*]},pty,raw,echo=0"
+  far="EXEC:mono $stubs/ST5520Simulator/bin/Debug/net48/ST5520Simulator.exe${opts[*]:+ ${opts[*]}},pty,raw,echo=0"
 else
   far="SYSTEM:cat >/dev/null"
 fi
